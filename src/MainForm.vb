@@ -53,6 +53,7 @@ Public Class MainForm
         LoadingGroupBox.BringToFront()
         WaitForSeconds(1)
         If My.Computer.Network.IsAvailable Then
+            CheckForUpdate()
             If OnACGuestNetwork() Then
                 'ACGuest
                 ACGuestGroupBox.BringToFront()
