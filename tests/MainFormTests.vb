@@ -87,8 +87,8 @@ Public Class MainFormTests
     'Lays out the shares under the mpr.dll stand-in's root, each holding a file that names it, and two accounts
     Private Sub LayOut(ParamArray shares As String())
         For Each share In shares
-            IO.Directory.CreateDirectory(Root + "/" + share.Replace("\", "/"))
-            IO.File.WriteAllText(Root + "/" + share.Replace("\", "/") + "/share", share)
+            Dim folder = IO.Directory.CreateDirectory(Root + "/" + share.Replace("\", "/")).FullName
+            IO.File.WriteAllText(folder + "/share", share)
         Next
         IO.File.WriteAllText(Root + "/users", "campusdomain\abcd1234 secret" + vbLf + "campusdomain\jsmith secret" + vbLf)
     End Sub
