@@ -22,11 +22,17 @@ typedef struct {
     char *lpLocalName, *lpRemoteName, *lpComment, *lpProvider;
 } NETRESOURCE;
 
+/* The path of dir/name under the root folder */
+static void under_root(char *path, const char *dir, const char *name)
+{
+    snprintf(path, PATH_MAX, "%s/%s%s", getenv("MPR_ROOT"), dir, name);
+}
+
 static int account_known(const char *user, const char *password)
 {
     char path[PATH_MAX], want[1024], line[1024];
     int found = 0;
-    snprintf(path, sizeof path, "%s/users", getenv("MPR_ROOT"));
+    under_root(path, "", "users");
     snprintf(want, sizeof want, "%s %s", user, password ? password : "");
     FILE *users = fopen(path, "r");
     while (users && !found && fgets(line, sizeof line, users)) {
@@ -45,7 +51,7 @@ int WNetAddConnection2A(NETRESOURCE *resource, char *password, char *user, int f
     const char *remote = resource->lpRemoteName;
     while (*remote == '\\')
         remote++;
-    snprintf(folder, sizeof folder, "%s/%s", getenv("MPR_ROOT"), remote);
+    under_root(folder, "", remote);
     for (char *c = folder; *c; c++)
         if (*c == '\\')
             *c = '/';
@@ -53,13 +59,13 @@ int WNetAddConnection2A(NETRESOURCE *resource, char *password, char *user, int f
         return ERROR_BAD_NETPATH;
     if (user && !account_known(user, password))
         return ERROR_INVALID_PASSWORD;
-    snprintf(link, sizeof link, "%s/%s", getenv("MPR_ROOT"), resource->lpLocalName);
+    under_root(link, "", resource->lpLocalName);
     if (symlink(target, link) != 0)
         return ERROR_ALREADY_ASSIGNED;
     if (flags & CONNECT_UPDATE_PROFILE) {
-        snprintf(link, sizeof link, "%s/persistent", getenv("MPR_ROOT"));
+        under_root(link, "", "persistent");
         mkdir(link, 0755);
-        snprintf(link, sizeof link, "%s/persistent/%s", getenv("MPR_ROOT"), resource->lpLocalName);
+        under_root(link, "persistent/", resource->lpLocalName);
         symlink(target, link);
     }
     return 0;
@@ -69,9 +75,9 @@ int WNetCancelConnection2A(char *name, int flags, int force)
 {
     char link[PATH_MAX];
     if (flags & CONNECT_UPDATE_PROFILE) {
-        snprintf(link, sizeof link, "%s/persistent/%s", getenv("MPR_ROOT"), name);
+        under_root(link, "persistent/", name);
         unlink(link);
     }
-    snprintf(link, sizeof link, "%s/%s", getenv("MPR_ROOT"), name);
+    under_root(link, "", name);
     return unlink(link) == 0 ? 0 : ERROR_NOT_CONNECTED;
 }
