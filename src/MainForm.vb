@@ -36,9 +36,9 @@ Public Class MainForm
     Public Shared CONNECTION_SPECIFIC As String = "Connection-specific DNS Suffix  . : campus.example"
     Public Shared COLLEGE_DNS As String = "DNS Servers . . . . . . . . . . . : 10.254.21.2"
     'Update Variables
-    Public Shared UPDATE_VERSIONFILE_LOCATION As String = "http://updates.example/DriveMapper/Version.txt"
-    Public Shared UPDATE_PROGRAMFILE_LOCATION As String = "http://updates.example/DriveMapper/MMServer-DriveMapper.exe"
-    Public Shared UPDATER_PROGRAM As String = "http://updates.example/DriveMapper/MMDM-Updater.exe"
+    Public Shared UPDATE_VERSIONFILE_LOCATION As String = "https://updates.example/DriveMapper/Version.txt"
+    Public Shared UPDATE_PROGRAMFILE_LOCATION As String = "https://updates.example/DriveMapper/MMServer-DriveMapper.exe"
+    Public Shared UPDATER_PROGRAM As String = "https://updates.example/DriveMapper/MMDM-Updater.exe"
     'These are used with the update processing
     Public Shared UpdateYesNo As Boolean = False
     Public Shared UpdateClicked As Boolean = False

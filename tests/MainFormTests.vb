@@ -5,7 +5,7 @@ Public Class MainFormTests
     Private ReadOnly Root As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
     Private ReadOnly Clicker As New Timer With {.Interval = 100}
     Private Form As MainForm
-    Private UpdateServer As Net.HttpListener
+    Private UpdateServer As Net.Sockets.TcpListener
 
     Public Sub New()
         'By default: no guest Wi-Fi, no VPN, the server answers and no update server does
@@ -23,7 +23,8 @@ Public Class MainFormTests
     Public Sub Dispose() Implements IDisposable.Dispose
         Clicker.Dispose()
         Form?.Dispose()
-        UpdateServer?.Close()
+        UpdateServer?.Stop()
+        Net.ServicePointManager.ServerCertificateValidationCallback = Nothing
         IO.Directory.Delete(Root, True)
     End Sub
 
@@ -130,24 +131,27 @@ Public Class MainFormTests
         Assert.True(Find("ConnectButton").Enabled)
     End Sub
 
-    'Serves Version.txt and the updater stand-in on 127.0.0.1 and points the program at them
+    'Serves Version.txt and the updater stand-in on 127.0.0.1, under the program's scheme and over TLS with a certificate
+    'that only the tests trust, and points the program at them
     Private Sub ServeUpdate(version As String)
-        Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        probe.Start()
-        Dim prefix = "http://127.0.0.1:" & CType(probe.LocalEndpoint, Net.IPEndPoint).Port & "/DriveMapper/"
-        probe.Stop()
+        UpdateServer = New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        UpdateServer.Start()
+        Dim prefix = New UriBuilder(MainForm.UPDATER_PROGRAM) With {.Host = "127.0.0.1", .Port = CType(UpdateServer.LocalEndpoint, Net.IPEndPoint).Port, .Path = "/DriveMapper/"}.ToString()
         Dim files As New Collections.Generic.Dictionary(Of String, Byte()) From {
             {"Version.txt", Text.Encoding.ASCII.GetBytes(version + vbCrLf)},
             {"MMDM-Updater.exe", IO.File.ReadAllBytes(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "MMDM-Updater.exe"))}}
-        UpdateServer = New Net.HttpListener()
-        UpdateServer.Prefixes.Add(prefix)
-        UpdateServer.Start()
+        Process.Start("sh", "-c ""openssl req -x509 -newkey rsa:2048 -nodes -subj /CN=127.0.0.1 -keyout $0.key -out $0.crt && openssl pkcs12 -export -legacy -passout pass: -inkey $0.key -in $0.crt -out $0"" " + Root + "/update.pfx").WaitForExit()
+        Dim certificate As New Security.Cryptography.X509Certificates.X509Certificate2(Root + "/update.pfx", "")
+        Net.ServicePointManager.ServerCertificateValidationCallback = Function(sender, cert, chain, errors) cert.GetCertHashString() = certificate.GetCertHashString()
         Threading.Tasks.Task.Run(Sub()
-                                     While UpdateServer.IsListening
-                                         Dim context = UpdateServer.GetContext()
-                                         Dim body = files(IO.Path.GetFileName(context.Request.Url.AbsolutePath))
-                                         context.Response.OutputStream.Write(body, 0, body.Length)
-                                         context.Response.Close()
+                                     While True
+                                         Using client = UpdateServer.AcceptTcpClient(), tls As New Net.Security.SslStream(client.GetStream())
+                                             tls.AuthenticateAsServer(certificate)
+                                             Dim body = files(IO.Path.GetFileName(New IO.StreamReader(tls).ReadLine().Split(" "c)(1)))
+                                             Dim head = Text.Encoding.ASCII.GetBytes("HTTP/1.1 200 OK" + vbCrLf + "Content-Length: " & body.Length & vbCrLf + "Connection: close" + vbCrLf + vbCrLf)
+                                             tls.Write(head, 0, head.Length)
+                                             tls.Write(body, 0, body.Length)
+                                         End Using
                                      End While
                                  End Sub)
         MainForm.UPDATE_VERSIONFILE_LOCATION = prefix + "Version.txt"
