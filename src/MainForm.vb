@@ -149,7 +149,7 @@ Public Class MainForm
         Try
             'This will use the college DNS if using the VPN will give an error if can not connect
             Dns.GetHostEntry(SERVER_ADDRESS)
-            My.Computer.Network.Ping(SERVER_ADDRESS)
+            If Not My.Computer.Network.Ping(SERVER_ADDRESS) Then Throw New NetworkInformation.PingException(SERVER_ADDRESS + " does not answer")
             Return False
         Catch ex As Exception
             'Check to see if you are connected to the college VPN 
