@@ -94,7 +94,7 @@ Public Class MainForm
         End Try
         'Compare the Versions
         'If the product version is greater than the software version return true 
-        If Decimal.Parse(newversion.Trim()) > PROGRAM_VERSION Then
+        If Decimal.Parse(newversion.Trim(), Globalization.CultureInfo.InvariantCulture) > PROGRAM_VERSION Then
             'update the label and buttons
             QuitButton.Visible = False
             UpdateVersionLabel.Text = "Version " + newversion.Trim + " is available for download."
