@@ -118,7 +118,12 @@ Public Class MainForm
 
 
             'Download the Updater
-            UpdateClient.DownloadFile(UPDATER_PROGRAM, Application.StartupPath + "\MMDM-Updater.exe")
+            Try
+                UpdateClient.DownloadFile(UPDATER_PROGRAM, Application.StartupPath + "\MMDM-Updater.exe")
+            Catch ex As Exception
+                QuitButton.Visible = True
+                Exit Sub
+            End Try
 
             'Open the Updater
             System.Diagnostics.Process.Start(Application.StartupPath + "\MMDM-Updater.exe", Application.ExecutablePath + "|" + UPDATE_PROGRAMFILE_LOCATION)
