@@ -133,19 +133,20 @@ Public Class MainForm
     Private Function OnACGuestNetwork() As Boolean
 
         'Check to see if the computer is connected to the ACGuest wireless 
-        Dim proc As New Process
-        Dim processinfo As New ProcessStartInfo("cmd.exe", "/c netsh wlan show interfaces")
-        processinfo.UseShellExecute = False
-        processinfo.CreateNoWindow = True
-        processinfo.RedirectStandardOutput = True
-        proc.StartInfo = processinfo
-        proc.Start()
-        Using procreader As IO.StreamReader = proc.StandardOutput
-            If procreader.ReadToEnd.Contains(BAD_WIFI_NAME) Then
-                Return True
-            Else
-                Return False
-            End If
+        Using proc As New Process
+            Dim processinfo As New ProcessStartInfo("cmd.exe", "/c netsh wlan show interfaces")
+            processinfo.UseShellExecute = False
+            processinfo.CreateNoWindow = True
+            processinfo.RedirectStandardOutput = True
+            proc.StartInfo = processinfo
+            proc.Start()
+            Using procreader As IO.StreamReader = proc.StandardOutput
+                If procreader.ReadToEnd.Contains(BAD_WIFI_NAME) Then
+                    Return True
+                Else
+                    Return False
+                End If
+            End Using
         End Using
 
     End Function
@@ -158,33 +159,34 @@ Public Class MainForm
             Return False
         Catch ex As Exception
             'Check to see if you are connected to the college VPN 
-            Dim proc As New Process
-            Dim processinfo As New ProcessStartInfo("cmd.exe", "/c ipconfig /all")
-            processinfo.UseShellExecute = False
-            processinfo.CreateNoWindow = True
-            processinfo.RedirectStandardOutput = True
-            proc.StartInfo = processinfo
-            proc.Start()
-            Using procreader As IO.StreamReader = proc.StandardOutput
-                Dim procresult = procreader.ReadToEnd
-                'Check to see if VPN connected and update the VPN label
-                If procresult.Contains(VPN_NAME_STRING) Then
-                    VPNErrorLabel.Visible = False
-                Else
-                    'If connected to college network but VPN is not connected, check the DNS to see if the college DNS is being used
-                    'If all else fails put up an error message for connecting to the VPN
-
-                    'Is college network configured but no DNS server
-                    If procresult.Contains(CONNECTION_SPECIFIC) And Not (procresult.Contains(COLLEGE_DNS)) Then
-                        VPNErrorLabel.Text = "Your network configuration is using external DNS servers." + Environment.NewLine + Environment.NewLine + "Please allow DHCP to provide the DNS server information."
+            Using proc As New Process
+                Dim processinfo As New ProcessStartInfo("cmd.exe", "/c ipconfig /all")
+                processinfo.UseShellExecute = False
+                processinfo.CreateNoWindow = True
+                processinfo.RedirectStandardOutput = True
+                proc.StartInfo = processinfo
+                proc.Start()
+                Using procreader As IO.StreamReader = proc.StandardOutput
+                    Dim procresult = procreader.ReadToEnd
+                    'Check to see if VPN connected and update the VPN label
+                    If procresult.Contains(VPN_NAME_STRING) Then
+                        VPNErrorLabel.Visible = False
                     Else
-                        'If here need to connect to the college VPN
-                        VPNErrorLabel.Text = "You are not connected to the college VPN server." + Environment.NewLine + Environment.NewLine + "If you are away from the college (i.e. at home) you need to connect to the college VPN server before running this application."
+                        'If connected to college network but VPN is not connected, check the DNS to see if the college DNS is being used
+                        'If all else fails put up an error message for connecting to the VPN
+
+                        'Is college network configured but no DNS server
+                        If procresult.Contains(CONNECTION_SPECIFIC) And Not (procresult.Contains(COLLEGE_DNS)) Then
+                            VPNErrorLabel.Text = "Your network configuration is using external DNS servers." + Environment.NewLine + Environment.NewLine + "Please allow DHCP to provide the DNS server information."
+                        Else
+                            'If here need to connect to the college VPN
+                            VPNErrorLabel.Text = "You are not connected to the college VPN server." + Environment.NewLine + Environment.NewLine + "If you are away from the college (i.e. at home) you need to connect to the college VPN server before running this application."
+                        End If
+                        VPNErrorLabel.Visible = True
+
                     End If
-                    VPNErrorLabel.Visible = True
 
-                End If
-
+                End Using
             End Using
             Return True
         End Try
